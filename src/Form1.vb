@@ -64,6 +64,7 @@ Public Class Form1
                         If Item = i Then
                             ListBox1.Items.RemoveAt(Item)
                             ListBox2.Items.RemoveAt(Item)
+                            Exit For
                         End If
 
                     Next
@@ -228,8 +229,8 @@ Public Class Form1
 
     Private Sub MenuItem23_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem23.Click
         Try
-            ListBox2.Items.Add(FLASHOCX.Movie)
             ListBox1.Items.Add(FileIO.FileSystem.GetFileInfo(FLASHOCX.Movie).Name.Replace(FileIO.FileSystem.GetFileInfo(FLASHOCX.Movie).Extension, ""))
+            ListBox2.Items.Add(FLASHOCX.Movie)
             If FileIO.FileSystem.FileExists(My.Application.Info.DirectoryPath & "\DAT.SDIO") = True Then
                 Kill(My.Application.Info.DirectoryPath & "\DAT.SDIO")
             End If

@@ -1,0 +1,122 @@
+Imports System.IO
+Imports System.Net
+Imports System.Threading
+
+' Tools > Flash Files Downloader (Dialog2), on a page served on port 80 of this machine.
+Public Class DownloaderTests
+    Private Const Page As String = "<html><body><embed src=""http://127.0.0.1/movies/one.swf""><embed src='/movies/two.swf'>" &
+                                   "<a href=""http://127.0.0.1/movies/one.swf"">again</a></body></html>"
+    Private Shared ReadOnly Site As Dictionary(Of String, Byte()) = Serve()
+
+    ' Serves the page and its two movies until the tests end.
+    Private Shared Function Serve() As Dictionary(Of String, Byte())
+        Dim folder As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
+        Directory.CreateDirectory(folder)
+        Dim files As New Dictionary(Of String, Byte()) From {
+            {"/page.html", Text.Encoding.ASCII.GetBytes(Page)},
+            {"/movies/one.swf", File.ReadAllBytes(Movie(folder & "/one.swf", 3))},
+            {"/movies/two.swf", File.ReadAllBytes(Movie(folder & "/two.swf", 7, compressed:=True))}}
+        Dim listener As New HttpListener()
+        listener.Prefixes.Add("http://127.0.0.1:80/")
+        listener.Start()
+        Dim server As New Thread(Sub()
+                                     Do
+                                         Dim request As HttpListenerContext = listener.GetContext()
+                                         Dim body As Byte() = files(request.Request.Url.AbsolutePath)
+                                         request.Response.OutputStream.Write(body, 0, body.Length)
+                                         request.Response.Close()
+                                     Loop
+                                 End Sub)
+        server.IsBackground = True
+        server.Start()
+        Return files
+    End Function
+
+    ' Opens the downloader from the main window and searches the page.
+    Private Function Search() As Dialog2
+        Start().MenuItem18.PerformClick()
+        Dim downloader As Dialog2 = WindowsApplication1.My.MyProject.Forms.Dialog2
+        downloader.TextBox1.Text = "http://127.0.0.1/page.html"
+        Answers.Enqueue("OK")
+        downloader.Button1.PerformClick()
+        WaitFor(Function() Said.Count > 0)
+        Return downloader
+    End Function
+
+    Private Sub CheckAll(ByVal downloader As Dialog2)
+        For i As Integer = 0 To downloader.CheckedListBox1.Items.Count - 1
+            downloader.CheckedListBox1.SetItemChecked(i, True)
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub StartListsEachLinkOnceAndAbsolute()
+        Ui.Run(Sub(dir)
+                   Dim downloader As Dialog2 = Search()
+                   Assert.Equal({"Search Completed."}, Said)
+                   Assert.Equal({"http://127.0.0.1/movies/one.swf", "http://127.0.0.1/movies/two.swf"}, downloader.CheckedListBox1.Items.Cast(Of String)())
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub DownloadSavesTheCheckedFiles()
+        Ui.Run(Sub(dir)
+                   Dim downloader As Dialog2 = Search()
+                   downloader.CheckedListBox1.SetItemChecked(1, True)
+                   Answers.Enqueue(dir)
+                   downloader.Button2.PerformClick()
+                   Assert.Equal({dir & "/two.swf"}, Directory.GetFiles(dir))
+                   Assert.Equal(Site("/movies/two.swf"), File.ReadAllBytes(dir & "/two.swf"))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub DownloadAndAddAlsoAddsToThePlaylist()
+        Ui.Run(Sub(dir)
+                   Dim downloader As Dialog2 = Search()
+                   CheckAll(downloader)
+                   Answers.Enqueue(dir)
+                   downloader.Button3.PerformClick()
+                   Assert.Equal(Site("/movies/one.swf"), File.ReadAllBytes(dir & "/one.swf"))
+                   Dim main As Form1 = WindowsApplication1.My.MyProject.Forms.Form1
+                   Assert.Equal({"one", "two"}, main.ListBox1.Items.Cast(Of String)())
+                   Assert.Equal({dir & "\one.swf", dir & "\two.swf"}, main.ListBox2.Items.Cast(Of String)())
+                   Assert.Equal({"2", "one \ " & dir & "\one.swf", "two \ " & dir & "\two.swf"}, Playlist())
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub AnExistingFileIsReplacedOnlyAfterYes()
+        Ui.Run(Sub(dir)
+                   Dim downloader As Dialog2 = Search()
+                   downloader.CheckedListBox1.SetItemChecked(0, True)
+                   File.WriteAllText(dir & "/one.swf", "old")
+                   For Each answer As String In {dir, "No"}
+                       Answers.Enqueue(answer)
+                   Next
+                   downloader.Button2.PerformClick()
+                   Assert.Equal("old", File.ReadAllText(dir & "/one.swf"))
+                   For Each answer As String In {dir, "Yes"}
+                       Answers.Enqueue(answer)
+                   Next
+                   downloader.Button2.PerformClick()
+                   Assert.Equal(Site("/movies/one.swf"), File.ReadAllBytes(dir & "/one.swf"))
+                   Assert.Equal(2, Said.Where(Function(text) text.StartsWith("'one.swf' is going to be downloaded.")).Count())
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub AnEmptyAddressOrNothingCheckedSaysSo()
+        Ui.Run(Sub(dir)
+                   Start().MenuItem18.PerformClick()
+                   Dim downloader As Dialog2 = WindowsApplication1.My.MyProject.Forms.Dialog2
+                   For i As Integer = 1 To 3
+                       Answers.Enqueue("OK")
+                   Next
+                   downloader.Button1.PerformClick()
+                   downloader.Button2.PerformClick()
+                   downloader.Button3.PerformClick()
+                   Assert.Equal({"Please enter a webpage address.", "No file(s) is selected.", "No file(s) is selected."}, Said)
+               End Sub)
+    End Sub
+End Class
