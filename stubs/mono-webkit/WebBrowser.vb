@@ -4,7 +4,6 @@
 ' returned, raises LoadStarted, LoadCommited and LoadFinished on the UI thread. The document gives
 ' the page's address and its text; nothing is rendered.
 Imports System.Reflection
-Imports System.Runtime.Remoting
 Imports System.Runtime.Remoting.Activation
 Imports System.Runtime.Remoting.Messaging
 Imports System.Runtime.Remoting.Proxies
@@ -26,7 +25,7 @@ Namespace Mono.WebKit
         Inherits ProxyAttribute
 
         Public Overrides Function CreateInstance(ByVal serverType As Type) As MarshalByRefObject
-            Return New Forwarder(serverType, GetType(IWebBrowser), New Engine).GetTransparentProxy()
+            Return New Forwarder(GetType(IWebBrowser), New Engine).GetTransparentProxy()
         End Function
     End Class
 
@@ -34,14 +33,11 @@ Namespace Mono.WebKit
     ' A member that the target lacks is one that nothing here calls: it throws.
     Public Class Forwarder
         Inherits RealProxy
-        Implements IRemotingTypeInfo
 
-        Private ReadOnly face As Type
         Private ReadOnly target As Object
 
-        Public Sub New(ByVal proxyType As Type, ByVal face As Type, ByVal target As Object)
-            MyBase.New(proxyType)
-            Me.face = face
+        Public Sub New(ByVal face As Type, ByVal target As Object)
+            MyBase.New(face)
             Me.target = target
         End Sub
 
@@ -51,19 +47,13 @@ Namespace Mono.WebKit
             End If
             Dim c As IMethodCallMessage = msg
             Dim m As MethodInfo = target.GetType().GetMethod(c.MethodName, c.MethodSignature)
-            If m Is Nothing Then Return New ReturnMessage(New NotImplementedException(face.Name & "." & c.MethodName), c)
+            If m Is Nothing Then Return New ReturnMessage(New NotImplementedException(GetProxiedType().Name & "." & c.MethodName), c)
             Try
                 Return New ReturnMessage(m.Invoke(target, c.Args), Nothing, 0, c.LogicalCallContext, c)
             Catch ex As TargetInvocationException
                 Return New ReturnMessage(ex.InnerException, c)
             End Try
         End Function
-
-        Public Function CanCastTo(ByVal fromType As Type, ByVal o As Object) As Boolean Implements IRemotingTypeInfo.CanCastTo
-            Return fromType.IsAssignableFrom(face)
-        End Function
-
-        Public Property TypeName As String Implements IRemotingTypeInfo.TypeName
     End Class
 
     ' The members of IWebBrowser, INavigation, IDocument and IElement that Mono's WebBrowser calls.
@@ -94,20 +84,20 @@ Namespace Mono.WebKit
 
         Public ReadOnly Property Navigation As INavigation
             Get
-                Return New Forwarder(GetType(INavigation), GetType(INavigation), Me).GetTransparentProxy()
+                Return New Forwarder(GetType(INavigation), Me).GetTransparentProxy()
             End Get
         End Property
 
         Public ReadOnly Property Document As IDocument
             Get
                 If address Is Nothing Then Return Nothing
-                Return New Forwarder(GetType(IDocument), GetType(IDocument), Me).GetTransparentProxy()
+                Return New Forwarder(GetType(IDocument), Me).GetTransparentProxy()
             End Get
         End Property
 
         Public ReadOnly Property DocumentElement As IElement
             Get
-                Return New Forwarder(GetType(IElement), GetType(IElement), Me).GetTransparentProxy()
+                Return New Forwarder(GetType(IElement), Me).GetTransparentProxy()
             End Get
         End Property
 
