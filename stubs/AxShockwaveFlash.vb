@@ -1,7 +1,8 @@
 ' Stand-in for the Flash Player ActiveX control (a renderer that this machine lacks). It keeps
 ' the members that the forms call: Movie reads the frame count and rate from the SWF header
 ' (FWS plain, CWS zlib-compressed after byte 8), Play advances the frames at the movie's rate,
-' and the control paints the movie's file name and current frame instead of the movie.
+' GotoFrame shows a frame and stops there, and the control paints the movie's file name and
+' current frame instead of the movie.
 Namespace AxShockwaveFlashObjects
 
     Public Class AxShockwaveFlash
@@ -57,7 +58,9 @@ Namespace AxShockwaveFlashObjects
             Clock.Stop()
         End Sub
 
+        ' Shows the frame and stops there, as the real control does.
         Public Sub GotoFrame(ByVal FrameNum As Integer)
+            Clock.Stop()
             frame = FrameNum
             Invalidate()
         End Sub

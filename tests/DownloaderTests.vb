@@ -37,7 +37,7 @@ Public Class DownloaderTests
         Start().MenuItem18.PerformClick()
         Dim downloader As Dialog2 = WindowsApplication1.My.MyProject.Forms.Dialog2
         downloader.TextBox1.Text = "http://127.0.0.1/page.html"
-        Answers.Enqueue("OK")
+        Answer("OK")
         downloader.Button1.PerformClick()
         WaitFor(Function() Said.Count > 0)
         Return downloader
@@ -63,7 +63,7 @@ Public Class DownloaderTests
         Ui.Run(Sub(dir)
                    Dim downloader As Dialog2 = Search()
                    downloader.CheckedListBox1.SetItemChecked(1, True)
-                   Answers.Enqueue(dir)
+                   Answer(dir)
                    downloader.Button2.PerformClick()
                    Assert.Equal({dir & "/two.swf"}, Directory.GetFiles(dir))
                    Assert.Equal(Site("/movies/two.swf"), File.ReadAllBytes(dir & "/two.swf"))
@@ -75,7 +75,7 @@ Public Class DownloaderTests
         Ui.Run(Sub(dir)
                    Dim downloader As Dialog2 = Search()
                    CheckAll(downloader)
-                   Answers.Enqueue(dir)
+                   Answer(dir)
                    downloader.Button3.PerformClick()
                    Assert.Equal(Site("/movies/one.swf"), File.ReadAllBytes(dir & "/one.swf"))
                    Dim main As Form1 = WindowsApplication1.My.MyProject.Forms.Form1
@@ -91,14 +91,10 @@ Public Class DownloaderTests
                    Dim downloader As Dialog2 = Search()
                    downloader.CheckedListBox1.SetItemChecked(0, True)
                    File.WriteAllText(dir & "/one.swf", "old")
-                   For Each answer As String In {dir, "No"}
-                       Answers.Enqueue(answer)
-                   Next
+                   Answer(dir, "No")
                    downloader.Button2.PerformClick()
                    Assert.Equal("old", File.ReadAllText(dir & "/one.swf"))
-                   For Each answer As String In {dir, "Yes"}
-                       Answers.Enqueue(answer)
-                   Next
+                   Answer(dir, "Yes")
                    downloader.Button2.PerformClick()
                    Assert.Equal(Site("/movies/one.swf"), File.ReadAllBytes(dir & "/one.swf"))
                    Assert.Equal(2, Said.Where(Function(text) text.StartsWith("'one.swf' is going to be downloaded.")).Count())
@@ -110,9 +106,7 @@ Public Class DownloaderTests
         Ui.Run(Sub(dir)
                    Start().MenuItem18.PerformClick()
                    Dim downloader As Dialog2 = WindowsApplication1.My.MyProject.Forms.Dialog2
-                   For i As Integer = 1 To 3
-                       Answers.Enqueue("OK")
-                   Next
+                   Answer("OK", "OK", "OK")
                    downloader.Button1.PerformClick()
                    downloader.Button2.PerformClick()
                    downloader.Button3.PerformClick()

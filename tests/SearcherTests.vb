@@ -68,7 +68,7 @@ Public Class SearcherTests
         Ui.Run(Sub(dir)
                    Dim searcher As Object = OpenWith(tool, Movie(dir & "/a.swf", 3))
                    Choose(searcher, 0)
-                   Answers.Enqueue(dir & "/copy")
+                   Answer(dir & "/copy")
                    Part(searcher, "MenuItem6").PerformClick()
                    Assert.Equal(File.ReadAllBytes(dir & "/a.swf"), File.ReadAllBytes(dir & "/copy.swf"))
                End Sub)
@@ -118,9 +118,7 @@ Public Class SearcherTests
     Public Sub WithNothingSelectedTheActionsSaySoAndHelpGivesItsHint(ByVal tool As String, ByVal hint As String)
         Ui.Run(Sub(dir)
                    Dim searcher As Object = OpenWith(tool, Movie(dir & "/a.swf", 3))
-                   For i As Integer = 1 To 5
-                       Answers.Enqueue("OK")
-                   Next
+                   Answer("OK", "OK", "OK", "OK", "OK")
                    Part(searcher, "MenuItem1").PerformClick()
                    Part(searcher, "MenuItem6").PerformClick()
                    Part(searcher, "MenuItem7").PerformClick()

@@ -12,10 +12,9 @@ Public Class ToolTests
     Public Sub ConvertPutsTheMovieAndTrailerBehindTheProjector()
         Ui.Run(Sub(dir)
                    Dim converter As Dialog3 = OpenConverter()
-                   Answers.Enqueue(Movie(dir & "/a.swf", 3, compressed:=True))
+                   Answer(Movie(dir & "/a.swf", 3, compressed:=True))
                    converter.Button1.PerformClick()
-                   Answers.Enqueue(dir & "/a")
-                   Answers.Enqueue("OK")
+                   Answer(dir & "/a", "OK")
                    converter.Button2.PerformClick()
                    Dim movieBytes As Byte() = File.ReadAllBytes(dir & "/a.swf")
                    Dim expected As Byte() = File.ReadAllBytes(Home & "/FlashEXE.PHXD").Concat(movieBytes).Concat({&H56, &H34, &H12, &HFA}).Concat(BitConverter.GetBytes(movieBytes.Length)).ToArray()
@@ -28,9 +27,7 @@ Public Class ToolTests
     Public Sub ConvertWithoutAFileOrProjectorSaysSoAndHelpGivesItsHint()
         Ui.Run(Sub(dir)
                    Dim converter As Dialog3 = OpenConverter()
-                   For i As Integer = 1 To 3
-                       Answers.Enqueue("OK")
-                   Next
+                   Answer("OK", "OK", "OK")
                    converter.Button2.PerformClick()
                    converter.Button5.PerformClick()
                    converter.TextBox1.Text = Movie(dir & "/a.swf", 3)

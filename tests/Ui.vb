@@ -8,9 +8,16 @@ Imports System.Threading
 ' Runs every test on one thread, as the program runs its forms, starts the program's main window
 ' and answers the message boxes and file dialogs that come up.
 Public Module Ui
-    ' What each box that comes up is answered with, in turn: a button's text for a message box, a
-    ' path or "Cancel" for a file or folder dialog.
-    Public ReadOnly Answers As New Queue(Of String)
+    Private ReadOnly Answers As New Queue(Of String)
+
+    ' Answers the boxes that come up next, in turn: a button's text for a message box, a path or
+    ' "Cancel" for a file or folder dialog. A box with no answer left is cancelled.
+    Public Sub Answer(ByVal ParamArray replies() As String)
+        For Each reply As String In replies
+            Answers.Enqueue(reply)
+        Next
+    End Sub
+
     ' The text of each message box that came up.
     Public ReadOnly Said As New List(Of String)
     Private ReadOnly host As Control = StartThread()
