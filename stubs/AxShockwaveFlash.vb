@@ -31,6 +31,7 @@ Namespace AxShockwaveFlashObjects
                     ReadHeader()
                     frame = 0
                 Catch ex As Exception
+                    ' A movie that can't be read has no frames: TotalFrames then fails.
                 End Try
                 Invalidate()
             End Set
