@@ -27,10 +27,11 @@ Public Class Dialog3
             ' then the movie's length as a little-endian integer. As with Make A Copy, ".exe" is
             ' always appended to the chosen name.
             Dim movie As Byte() = My.Computer.FileSystem.ReadAllBytes(TextBox1.Text)
-            FileCopy(My.Application.Info.DirectoryPath & "\FlashEXE.PHXD", w.FileName + ".exe")
-            My.Computer.FileSystem.WriteAllBytes(w.FileName + ".exe", movie, True)
-            My.Computer.FileSystem.WriteAllBytes(w.FileName + ".exe", New Byte() {&H56, &H34, &H12, &HFA}, True)
-            My.Computer.FileSystem.WriteAllBytes(w.FileName + ".exe", BitConverter.GetBytes(movie.Length), True)
+            Dim exe As String = w.FileName + ".exe"
+            FileCopy(My.Application.Info.DirectoryPath & "\FlashEXE.PHXD", exe)
+            My.Computer.FileSystem.WriteAllBytes(exe, movie, True)
+            My.Computer.FileSystem.WriteAllBytes(exe, New Byte() {&H56, &H34, &H12, &HFA}, True)
+            My.Computer.FileSystem.WriteAllBytes(exe, BitConverter.GetBytes(movie.Length), True)
             MsgBox("The converting is done.", MsgBoxStyle.Information)
         End If
     End Sub

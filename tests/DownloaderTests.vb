@@ -43,12 +43,6 @@ Public Class DownloaderTests
         Return downloader
     End Function
 
-    Private Sub CheckAll(ByVal downloader As Dialog2)
-        For i As Integer = 0 To downloader.CheckedListBox1.Items.Count - 1
-            downloader.CheckedListBox1.SetItemChecked(i, True)
-        Next
-    End Sub
-
     <Fact>
     Public Sub StartListsEachLinkOnceAndAbsolute()
         Ui.Run(Sub(dir)
@@ -74,7 +68,8 @@ Public Class DownloaderTests
     Public Sub DownloadAndAddAlsoAddsToThePlaylist()
         Ui.Run(Sub(dir)
                    Dim downloader As Dialog2 = Search()
-                   CheckAll(downloader)
+                   downloader.CheckedListBox1.SetItemChecked(0, True)
+                   downloader.CheckedListBox1.SetItemChecked(1, True)
                    Answer(dir)
                    downloader.Button3.PerformClick()
                    Assert.Equal(Site("/movies/one.swf"), File.ReadAllBytes(dir & "/one.swf"))
