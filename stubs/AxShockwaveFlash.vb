@@ -99,7 +99,9 @@ Namespace AxShockwaveFlashObjects
         Protected Overrides Sub OnPaint(ByVal e As System.Windows.Forms.PaintEventArgs)
             MyBase.OnPaint(e)
             If frame >= 0 Then
-                e.Graphics.DrawString(System.IO.Path.GetFileName(moviePath) & "  " & frame & " / " & frames, Font, System.Drawing.Brushes.Black, 4, 4)
+                ' In the middle, as the movie is shown: Dialog4 places the control partly above its panel.
+                Dim middle As New System.Drawing.StringFormat With {.Alignment = System.Drawing.StringAlignment.Center, .LineAlignment = System.Drawing.StringAlignment.Center}
+                e.Graphics.DrawString(System.IO.Path.GetFileName(moviePath) & "  " & frame & " / " & frames, Font, System.Drawing.Brushes.Black, ClientRectangle, middle)
             End If
         End Sub
 

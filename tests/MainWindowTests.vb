@@ -122,6 +122,19 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
+    Public Sub OpenFileLocationOpensTheEntrysFolder()
+        Ui.Run(Sub(dir)
+                   Dim opener As String = Ui.Opener(dir)
+                   IO.Directory.CreateDirectory(dir & "/films")
+                   WritePlaylist("1", "Clip \ " & Movie(dir & "/films/clip.swf", 3))
+                   Dim main As Form1 = Start()
+                   main.ListBox1.SelectedIndex = 0
+                   main.MenuItem29.PerformClick()
+                   Assert.Equal(dir & "/films", Opened(opener))
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub AddToPlaylistAddsAndSaves()
         Ui.Run(Sub(dir)
                    Dim main As Form1 = Start(Movie(dir & "/now.swf", 3))

@@ -61,6 +61,37 @@ Public Class SearcherTests
                End Sub)
     End Sub
 
+    <Fact>
+    Public Sub TemporaryInternetFilesStartListsTheFlashFilesOfTheCacheFolder()
+        Ui.Run(Sub(dir)
+                   Directory.CreateDirectory(dir & "/cache/site/media")
+                   Movie(dir & "/cache/a.swf", 3)
+                   Movie(dir & "/cache/site/media/b.swf", 3)
+                   File.WriteAllText(dir & "/cache/site/page.html", "")
+                   System.Environment.SetEnvironmentVariable("XDG_CACHE_HOME", dir & "/cache")
+                   Start().MenuItem12.PerformClick()
+                   Dim searcher As Dialog4 = WindowsApplication1.My.MyProject.Forms.Dialog4
+                   searcher.Button4.PerformClick()
+                   ' The search starts at the cache folder with "\" after it, which MONO_IOMAP takes for "/".
+                   Assert.Equal({dir & "/cache\/a.swf", dir & "/cache\/site/media/b.swf"}, searcher.listbox1.Items.Cast(Of String)())
+                   Assert.Equal({"a.swf", "b.swf"}, searcher.ListBox2.Items.Cast(Of String)())
+               End Sub)
+    End Sub
+
+    <Theory>
+    <InlineData("Dialog1")>
+    <InlineData("Dialog4")>
+    Public Sub OpenFileLocationOpensTheFilesFolder(ByVal tool As String)
+        Ui.Run(Sub(dir)
+                   Dim opener As String = Ui.Opener(dir)
+                   Directory.CreateDirectory(dir & "/films")
+                   Dim searcher As Object = OpenWith(tool, Movie(dir & "/films/a.swf", 3))
+                   Choose(searcher, 0)
+                   Part(searcher, "MenuItem3").PerformClick()
+                   Assert.Equal(dir & "/films", Opened(opener))
+               End Sub)
+    End Sub
+
     <Theory>
     <InlineData("Dialog1")>
     <InlineData("Dialog4")>

@@ -120,6 +120,21 @@ Public Module Ui
         File.WriteAllLines(Path.Combine(Home, "DAT.SDIO"), lines)
     End Sub
 
+    ' Puts first on PATH an xdg-open that writes the path it is handed to a file, and gives that
+    ' file's name.
+    Public Function Opener(ByVal dir As String) As String
+        File.WriteAllText(dir & "/xdg-open", "#!/bin/sh" & vbLf & "printf %s ""$1"" > " & dir & "/part && mv " & dir & "/part " & dir & "/opened" & vbLf)
+        Shell("chmod +x " & dir & "/xdg-open", AppWinStyle.Hide, True)
+        System.Environment.SetEnvironmentVariable("PATH", dir & ":" & System.Environment.GetEnvironmentVariable("PATH"))
+        Return dir & "/opened"
+    End Function
+
+    ' What the program handed to the desktop's opener.
+    Public Function Opened(ByVal opener As String) As String
+        WaitFor(Function() File.Exists(opener))
+        Return File.ReadAllText(opener)
+    End Function
+
     Private Sub AnswerBox(ByVal sender As Object, ByVal e As EventArgs)
         For Each f As Form In Application.OpenForms
             Dim kind As String = f.GetType().Name
@@ -127,9 +142,11 @@ Public Module Ui
             Dim answer As String = If(Answers.Count > 0, Answers.Dequeue(), "Cancel")
             If kind = "MessageBoxForm" Then
                 Said.Add(Field(f, "msgbox_text"))
+                Dim answered As Boolean = False
                 For Each b As Control In f.Controls
-                    If b.Text.Replace("&", "") = answer Then CType(b, Button).PerformClick()
+                    If b.Text.Replace("&", "") = answer Then CType(b, Button).PerformClick() : answered = True
                 Next
+                If Not answered Then f.DialogResult = DialogResult.Cancel
             Else
                 ' A file's path is typed into the file dialog's name box, as a user does.
                 Dim dialog As Object = Field(f, "owner")
