@@ -149,13 +149,14 @@ Public Class SearcherTests
     Public Sub WithNothingSelectedTheActionsSaySoAndHelpGivesItsHint(ByVal tool As String, ByVal hint As String)
         Ui.Run(Sub(dir)
                    Dim searcher As Object = OpenWith(tool, Movie(dir & "/a.swf", 3))
-                   Answer("OK", "OK", "OK", "OK", "OK")
+                   Answer("OK", "OK", "OK", "OK", "OK", "OK")
                    Part(searcher, "MenuItem1").PerformClick()
+                   Part(searcher, "MenuItem3").PerformClick()
                    Part(searcher, "MenuItem6").PerformClick()
                    Part(searcher, "MenuItem7").PerformClick()
                    Part(searcher, "MenuItem5").PerformClick()
                    Part(searcher, "Button5").PerformClick()
-                   Assert.Equal({"No file selected.", "No file selected.", "No file selected.", "No file selected.", hint}, Said)
+                   Assert.Equal({"No file selected.", "No file selected.", "No file selected.", "No file selected.", "No file selected.", hint}, Said)
                End Sub)
     End Sub
 End Class
