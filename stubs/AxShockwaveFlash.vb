@@ -13,6 +13,8 @@ Namespace AxShockwaveFlashObjects
         Private moviePath As String = ""
         Private frames As Integer = -1
         Private frame As Integer = -1
+        ' The text goes in the middle, as the movie is shown: Dialog4 places the control partly above its panel.
+        Private Shared ReadOnly middle As New System.Drawing.StringFormat With {.Alignment = System.Drawing.StringAlignment.Center, .LineAlignment = System.Drawing.StringAlignment.Center}
 
         Public Property OcxState As System.Windows.Forms.AxHost.State
         Public Property BGColor As String
@@ -99,8 +101,6 @@ Namespace AxShockwaveFlashObjects
         Protected Overrides Sub OnPaint(ByVal e As System.Windows.Forms.PaintEventArgs)
             MyBase.OnPaint(e)
             If frame >= 0 Then
-                ' In the middle, as the movie is shown: Dialog4 places the control partly above its panel.
-                Dim middle As New System.Drawing.StringFormat With {.Alignment = System.Drawing.StringAlignment.Center, .LineAlignment = System.Drawing.StringAlignment.Center}
                 e.Graphics.DrawString(System.IO.Path.GetFileName(moviePath) & "  " & frame & " / " & frames, Font, System.Drawing.Brushes.Black, ClientRectangle, middle)
             End If
         End Sub
