@@ -190,10 +190,14 @@ Public Class Dialog1
     Private Sub MenuItem3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem3.Click
         Try
 
-            ' Any failure shows "No file selected.", including when nothing is selected.
+            ' With nothing selected GetFileInfo fails, which shows "No file selected.".
             Process.Start(My.Computer.FileSystem.GetFileInfo(listbox1.SelectedItem).Directory.FullName)
         Catch ex As Exception
-            MsgBox("No file selected.", MsgBoxStyle.Information)
+            If listbox1.SelectedIndex <> -1 Then
+                MsgBox(ex.Message, MsgBoxStyle.Critical)
+            Else
+                MsgBox("No file selected.", MsgBoxStyle.Information)
+            End If
         End Try
 
     End Sub
@@ -209,11 +213,9 @@ Public Class Dialog1
             Panel2.Top = MousePosition.Y - Me.Top - 100
             If listbox1.SelectedIndex <> -1 Then
                 Label3.Text = "File Name : " & FileIO.FileSystem.GetName(listbox1.SelectedItem)
-                Dim a As Integer = FileLen(listbox1.SelectedItem)
+                Dim a As Long = FileLen(listbox1.SelectedItem)
                 Dim atoStre As String = a.ToString
 
-                ' Sizes of 1073741824 bytes or more match no branch and leave Label4 showing its
-                ' previous text.
                 If a < 1024 Then
 
                     Label4.Text = "File Size : " & a.ToString & " Bytes"
@@ -232,8 +234,9 @@ Public Class Dialog1
                         r.SelectionLength = r.TextLength
                         r.SelectedText = ""
                         Label4.Text = "File Size : " & r.Text & " KB"
+                        r.Dispose()
                     End If
-                    If a >= 1048576 And a < 1073741824 Then
+                    If a >= 1048576 Then
                         atoStre = Val(atoStre) / 1048576
                         Dim r As New RichTextBox
                         r.Text = atoStre
@@ -242,6 +245,7 @@ Public Class Dialog1
                         r.SelectionLength = r.TextLength
                         r.SelectedText = ""
                         Label4.Text = "File Size : " & r.Text & " MB"
+                        r.Dispose()
                     End If
                 End If
 
@@ -275,7 +279,7 @@ Public Class Dialog1
             Panel2.Top = MousePosition.Y - Me.Top - 100
             If listbox1.SelectedIndex <> -1 Then
                 Label3.Text = "File Name : " & FileIO.FileSystem.GetName(listbox1.SelectedItem)
-                Dim a As Integer = FileLen(listbox1.SelectedItem)
+                Dim a As Long = FileLen(listbox1.SelectedItem)
                 Dim atoStre As String = a.ToString
 
                 If a < 1024 Then
@@ -291,8 +295,9 @@ Public Class Dialog1
                         r.SelectionLength = r.TextLength
                         r.SelectedText = ""
                         Label4.Text = "File Size : " & r.Text & " KB"
+                        r.Dispose()
                     End If
-                    If a >= 1048576 And a < 1073741824 Then
+                    If a >= 1048576 Then
                         atoStre = Val(atoStre) / 1048576
                         Dim r As New RichTextBox
                         r.Text = atoStre
@@ -301,6 +306,7 @@ Public Class Dialog1
                         r.SelectionLength = r.TextLength
                         r.SelectedText = ""
                         Label4.Text = "File Size : " & r.Text & " MB"
+                        r.Dispose()
                     End If
                 End If
 
@@ -313,13 +319,13 @@ Public Class Dialog1
     End Sub
 
     Private Sub MenuItem6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem6.Click
-        ' A copy is made only when exactly one item is selected. The target is the chosen name
-        ' with ".swf" appended.
+        ' A copy is made only when exactly one item is selected. The target is the chosen name,
+        ' with ".swf" appended when it lacks it.
         If listbox1.SelectedIndices.Count = 1 Then
             Dim d As New SaveFileDialog
             d.Filter = "Flash File (.swf) | *.swf*"
             If d.ShowDialog = Windows.Forms.DialogResult.OK Then
-                FileCopy(listbox1.SelectedItem, d.FileName & ".swf")
+                FileCopy(listbox1.SelectedItem, If(d.FileName.EndsWith(".swf", StringComparison.OrdinalIgnoreCase), d.FileName, d.FileName & ".swf"))
             End If
         Else : MsgBox("No file selected.", MsgBoxStyle.Information)
         End If
@@ -331,7 +337,7 @@ Public Class Dialog1
             ' index. The name is the file name with its extension text removed, so "intro.swf"
             ' becomes "intro".
             Form1.ListBox2.Items.Add(listbox1.SelectedItem)
-            Form1.ListBox1.Items.Add(FileIO.FileSystem.GetFileInfo(listbox1.SelectedItem).Name.Replace(FileIO.FileSystem.GetFileInfo(listbox1.SelectedItem).Extension, ""))
+            Form1.ListBox1.Items.Add(Path.GetFileNameWithoutExtension(FileIO.FileSystem.GetFileInfo(listbox1.SelectedItem).Name))
             If FileIO.FileSystem.FileExists(My.Application.Info.DirectoryPath & "\DAT.SDIO") = True Then
                 ' The playlist file is rewritten whole. The first line is the entry count,
                 ' followed by one line per entry such as "intro \ C:\games\intro.swf".

@@ -55,12 +55,14 @@ Public Class Dialog2
                 RichTextBox2.Text = RichTextBox1.SelectedText
                 RichTextBox2.SelectionStart = 0
                 RichTextBox2.SelectionLength = 1
-                If RichTextBox2.SelectedText = "/" Then
+                If RichTextBox2.Text.StartsWith("//") Then
+                    RichTextBox2.Text = WebBrowser1.Document.Url.Scheme & ":" & RichTextBox2.Text
+                ElseIf RichTextBox2.SelectedText = "/" Then
                     RichTextBox2.SelectedText = ""
                     RichTextBox2.Text = "http://" & WebBrowser1.Document.Url.Host & "/" & RichTextBox2.Text
                 Else
                     RichTextBox2.SelectionLength = 7
-                    If RichTextBox2.SelectedText <> "http://" Then
+                    If RichTextBox2.SelectedText <> "http://" And Not RichTextBox2.Text.StartsWith("https://") Then
                         RichTextBox2.Text = "http://" & WebBrowser1.Document.Url.Host & "/" & RichTextBox2.Text
                     End If
                 End If
@@ -68,6 +70,7 @@ Public Class Dialog2
                 If Me.CheckedListBox1.Items.Contains(RichTextBox2.Text) = False Then
                     Me.CheckedListBox1.Items.Add(RichTextBox2.Text)
                 End If
+                RichTextBox2.Dispose()
                 ' Deleting the link removes this ".swf" from the buffer. Without it, Contains
                 ' stays true and the loop never ends.
                 RichTextBox1.SelectedText = ""
@@ -89,18 +92,21 @@ Public Class Dialog2
                 RichTextBox2.Text = RichTextBox1.SelectedText
                 RichTextBox2.SelectionStart = 0
                 RichTextBox2.SelectionLength = 1
-                If RichTextBox2.SelectedText = "/" Then
+                If RichTextBox2.Text.StartsWith("//") Then
+                    RichTextBox2.Text = WebBrowser1.Document.Url.Scheme & ":" & RichTextBox2.Text
+                ElseIf RichTextBox2.SelectedText = "/" Then
                     RichTextBox2.SelectedText = ""
                     RichTextBox2.Text = "http://" & WebBrowser1.Document.Url.Host & "/" & RichTextBox2.Text
                 Else
                     RichTextBox2.SelectionLength = 7
-                    If RichTextBox2.SelectedText <> "http://" Then
+                    If RichTextBox2.SelectedText <> "http://" And Not RichTextBox2.Text.StartsWith("https://") Then
                         RichTextBox2.Text = "http://" & WebBrowser1.Document.Url.Host & "/" & RichTextBox2.Text
                     End If
                 End If
                 If Me.CheckedListBox1.Items.Contains(RichTextBox2.Text) = False Then
                     Me.CheckedListBox1.Items.Add(RichTextBox2.Text)
                 End If
+                RichTextBox2.Dispose()
                 RichTextBox1.SelectedText = ""
             Loop
             
@@ -138,15 +144,19 @@ Public Class Dialog2
             RichTextBox1.SelectionLength = RichTextBox1.TextLength
             RichTextBox1.Text = System.IO.Path.GetFileName(RichTextBox1.SelectedText)
             RichTextBox1.SelectAll()
-            If FileIO.FileSystem.FileExists(FolderBrowserDialog1.SelectedPath & "\" & RichTextBox1.SelectedText) Then
-                If MsgBox("'" & RichTextBox1.SelectedText & "' is going to be downloaded. But another file with this name already exists. Do you want to replace the old file with this one ?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
-                    ' Overwrite is True, so replacing an existing file depends on the prompt
-                    ' above. Timeout is 10000 ms.
+            Try
+                If FileIO.FileSystem.FileExists(FolderBrowserDialog1.SelectedPath & "\" & RichTextBox1.SelectedText) Then
+                    If MsgBox("'" & RichTextBox1.SelectedText & "' is going to be downloaded. But another file with this name already exists. Do you want to replace the old file with this one ?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
+                        ' Overwrite is True, so replacing an existing file depends on the prompt
+                        ' above. Timeout is 10000 ms.
+                        My.Computer.Network.DownloadFile(File, FolderBrowserDialog1.SelectedPath & "\" & RichTextBox1.SelectedText, "", "", True, 10000, True)
+                    End If
+                Else
                     My.Computer.Network.DownloadFile(File, FolderBrowserDialog1.SelectedPath & "\" & RichTextBox1.SelectedText, "", "", True, 10000, True)
                 End If
-            Else
-                My.Computer.Network.DownloadFile(File, FolderBrowserDialog1.SelectedPath & "\" & RichTextBox1.SelectedText, "", "", True, 10000, True)
-            End If
+            Catch ex As Exception
+                MsgBox("Error in downloading '" & RichTextBox1.SelectedText & "' , " & ex.Message, MsgBoxStyle.Critical)
+            End Try
         Next
     End Sub
    
@@ -181,18 +191,24 @@ Public Class Dialog2
             RichTextBox1.Text = System.IO.Path.GetFileName(RichTextBox1.SelectedText)
             RichTextBox1.SelectAll()
 
-            If FileIO.FileSystem.FileExists(FolderBrowserDialog1.SelectedPath & "\" & RichTextBox1.SelectedText) Then
-                If MsgBox("'" & RichTextBox1.SelectedText & "' is going to be downloaded. But another file with this name already exists. Do you want to replace the old file with this one ?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
+            Try
+                If FileIO.FileSystem.FileExists(FolderBrowserDialog1.SelectedPath & "\" & RichTextBox1.SelectedText) Then
+                    If MsgBox("'" & RichTextBox1.SelectedText & "' is going to be downloaded. But another file with this name already exists. Do you want to replace the old file with this one ?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
+                        My.Computer.Network.DownloadFile(File, FolderBrowserDialog1.SelectedPath & "\" & RichTextBox1.SelectedText, "", "", True, 10000, True)
+                    End If
+                Else
                     My.Computer.Network.DownloadFile(File, FolderBrowserDialog1.SelectedPath & "\" & RichTextBox1.SelectedText, "", "", True, 10000, True)
                 End If
-            Else
-                My.Computer.Network.DownloadFile(File, FolderBrowserDialog1.SelectedPath & "\" & RichTextBox1.SelectedText, "", "", True, 10000, True)
-            End If
+            Catch ex As Exception
+                MsgBox("Error in downloading '" & RichTextBox1.SelectedText & "' , " & ex.Message, MsgBoxStyle.Critical)
+                ' A file that could not be downloaded is not added to the playlist.
+                Continue For
+            End Try
             ' ListBox1 and ListBox2 are parallel by index, holding name and path. If the user
             ' declines the replace, the existing file is still added.
             Form1.ListBox2.Items.Add(FolderBrowserDialog1.SelectedPath & "\" & RichTextBox1.SelectedText)
             ' Strips the extension from the name, e.g. C:\x\clip.swf gives clip.
-            Form1.ListBox1.Items.Add(FileIO.FileSystem.GetFileInfo(FolderBrowserDialog1.SelectedPath & "\" & RichTextBox1.SelectedText).Name.Replace(FileIO.FileSystem.GetFileInfo(FolderBrowserDialog1.SelectedPath & "\" & RichTextBox1.SelectedText).Extension, ""))
+            Form1.ListBox1.Items.Add(System.IO.Path.GetFileNameWithoutExtension(FileIO.FileSystem.GetFileInfo(FolderBrowserDialog1.SelectedPath & "\" & RichTextBox1.SelectedText).Name))
 
             ' The data file is rewritten in full after each file, so it always matches both lists.
             If FileIO.FileSystem.FileExists(My.Application.Info.DirectoryPath & "\" & "DAT.SDIO") Then

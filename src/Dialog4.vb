@@ -33,7 +33,11 @@ Public Class Dialog4
         Try
             Process.Start(My.Computer.FileSystem.GetFileInfo(listbox1.SelectedItem).Directory.FullName)
         Catch ex As Exception
-            MsgBox("No file selected.", MsgBoxStyle.Information)
+            If listbox1.SelectedIndex <> -1 Then
+                MsgBox(ex.Message, MsgBoxStyle.Critical)
+            Else
+                MsgBox("No file selected.", MsgBoxStyle.Information)
+            End If
         End Try
     End Sub
     Private Sub MenuItem5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem5.Click
@@ -46,7 +50,7 @@ Public Class Dialog4
             Me.Panel2.Top = MousePosition.Y - Me.Top - 100
             If Me.listbox1.SelectedIndex <> -1 Then
                 Me.Label3.Text = "File Name : " & Microsoft.VisualBasic.FileIO.FileSystem.GetName(listbox1.SelectedItem)
-                Dim s As Integer = FileLen(listbox1.SelectedItem)
+                Dim s As Long = FileLen(listbox1.SelectedItem)
                 Dim s1 As String = s.ToString
                 If s < 1024 Then
                     Me.Label4.Text = "File Size : " & s.ToString & " Bytes"
@@ -63,10 +67,9 @@ Public Class Dialog4
                         c.SelectionLength = c.TextLength
                         c.SelectedText = ""
                         Me.Label4.Text = "File Size : " & c.Text & " KB"
+                        c.Dispose()
                     End If
-                    ' A file of 1073741824 bytes or more matches no branch, so Label4 keeps its
-                    ' previous text.
-                    If s >= 1048576 And s < 1073741824 Then
+                    If s >= 1048576 Then
                         s1 = Val(s1) / 1048576
                         Dim c As New RichTextBox
                         c.Text = s1
@@ -75,6 +78,7 @@ Public Class Dialog4
                         c.SelectionLength = c.TextLength
                         c.SelectedText = ""
                         Me.Label4.Text = "File Size : " & c.Text & " MB"
+                        c.Dispose()
                     End If
                 End If
                 Me.Label5.Text = "Date Created : " & My.Computer.FileSystem.GetFileInfo(listbox1.SelectedItem).CreationTime
@@ -106,7 +110,7 @@ Public Class Dialog4
 
             If Me.listbox1.SelectedIndex <> -1 Then
                 Me.Label3.Text = "File Name : " & Microsoft.VisualBasic.FileIO.FileSystem.GetName(listbox1.SelectedItem)
-                Dim s As Integer = FileLen(listbox1.SelectedItem)
+                Dim s As Long = FileLen(listbox1.SelectedItem)
                 Dim s1 As String = s.ToString
                 If s < 1024 Then
                     Me.Label4.Text = "File Size : " & s.ToString & " Bytes"
@@ -120,8 +124,9 @@ Public Class Dialog4
                         c.SelectionLength = c.TextLength
                         c.SelectedText = ""
                         Me.Label4.Text = "File Size : " & c.Text & " KB"
+                        c.Dispose()
                     End If
-                    If s >= 1048576 And s < 1073741824 Then
+                    If s >= 1048576 Then
                         s1 = Val(s1) / 1048576
                         Dim c As New RichTextBox
                         c.Text = s1
@@ -130,6 +135,7 @@ Public Class Dialog4
                         c.SelectionLength = c.TextLength
                         c.SelectedText = ""
                         Me.Label4.Text = "File Size : " & c.Text & " MB"
+                        c.Dispose()
                     End If
                 End If
                 Me.Label5.Text = "Date Created : " & My.Computer.FileSystem.GetFileInfo(listbox1.SelectedItem).CreationTime
@@ -144,7 +150,7 @@ Public Class Dialog4
             Dim v As New SaveFileDialog
             v.Filter = "Flash File (.swf) | *.swf*"
             If v.ShowDialog = DialogResult.OK Then
-                FileCopy(listbox1.SelectedItem, v.FileName & ".swf")
+                FileCopy(listbox1.SelectedItem, If(v.FileName.EndsWith(".swf", StringComparison.OrdinalIgnoreCase), v.FileName, v.FileName & ".swf"))
             End If
         Else : MsgBox("No file selected.", MsgBoxStyle.Information)
         End If
@@ -153,8 +159,8 @@ Public Class Dialog4
     Private Sub MenuItem7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem7.Click
         If listbox1.SelectedIndices.Count <> 0 Then
             Form1.ListBox2.Items.Add(listbox1.SelectedItem)
-            ' The display name is the file name with its extension text removed by Replace.
-            Form1.ListBox1.Items.Add(Microsoft.VisualBasic.FileIO.FileSystem.GetFileInfo(listbox1.SelectedItem).Name.Replace(Microsoft.VisualBasic.FileIO.FileSystem.GetFileInfo(listbox1.SelectedItem).Extension, ""))
+            ' The display name is the file name without its extension.
+            Form1.ListBox1.Items.Add(System.IO.Path.GetFileNameWithoutExtension(Microsoft.VisualBasic.FileIO.FileSystem.GetFileInfo(listbox1.SelectedItem).Name))
             ' The playlist file is deleted before writing because every write below uses Append
             ' mode. Without the delete, the whole list would be added after the old contents.
             If FileIO.FileSystem.FileExists(My.Application.Info.DirectoryPath & "\DAT.SDIO") Then
@@ -191,6 +197,8 @@ Public Class Dialog4
         Me.Label9.Refresh()
         Me.Label9.Refresh()
         Me.Label9.Refresh()
+        listbox1.Items.Clear()
+        ListBox2.Items.Clear()
         Dim list As New ListBox
         Dim listfolders As New ListBox
         Dim listsubfolders As New ListBox
@@ -231,8 +239,6 @@ Public Class Dialog4
             If listfolders.Items.Count = 0 Then Exit Do
             listsubfolders.Items.Clear()
         Loop
-        ' Results are added to whatever the lists already hold. Running the search again lists the
-        ' same files a second time.
         For Each folders As String In list2.Items
             ' The "*.swf*" pattern also matches extensions that start with ".swf".
             For Each file As String In System.IO.Directory.GetFiles(folders, "*.swf*", IO.SearchOption.TopDirectoryOnly)

@@ -103,7 +103,7 @@ Public Class Form1
                 ListBox2.Items.Add(file)
                 ' The display name is the file name with its extension text removed, e.g.
                 ' "C:\Movies\Intro.swf" gives "Intro".
-                ListBox1.Items.Add(FileIO.FileSystem.GetFileInfo(file).Name.Replace(FileIO.FileSystem.GetFileInfo(file).Extension, ""))
+                ListBox1.Items.Add(IO.Path.GetFileNameWithoutExtension(FileIO.FileSystem.GetFileInfo(file).Name))
             Next
         End If
         If FileIO.FileSystem.FileExists(My.Application.Info.DirectoryPath & "\DAT.SDIO") = True Then
@@ -213,7 +213,11 @@ Public Class Form1
     End Sub
 
     Private Sub Button3_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
-        My.Computer.Network.DownloadFile("http://203.0.113.10/games/trucklaunchmaniac.swf", "D:\Track.swf")
+        Try
+            My.Computer.Network.DownloadFile("http://203.0.113.10/games/trucklaunchmaniac.swf", "D:\Track.swf")
+        Catch ex As Exception
+            MsgBox("Error in downloading 'Track.swf' , " & ex.Message, MsgBoxStyle.Critical)
+        End Try
     End Sub
 
     Private Sub AddFilesToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
@@ -229,7 +233,7 @@ Public Class Form1
 
     Private Sub MenuItem23_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem23.Click
         Try
-            ListBox1.Items.Add(FileIO.FileSystem.GetFileInfo(FLASHOCX.Movie).Name.Replace(FileIO.FileSystem.GetFileInfo(FLASHOCX.Movie).Extension, ""))
+            ListBox1.Items.Add(IO.Path.GetFileNameWithoutExtension(FileIO.FileSystem.GetFileInfo(FLASHOCX.Movie).Name))
             ListBox2.Items.Add(FLASHOCX.Movie)
             If FileIO.FileSystem.FileExists(My.Application.Info.DirectoryPath & "\DAT.SDIO") = True Then
                 Kill(My.Application.Info.DirectoryPath & "\DAT.SDIO")
@@ -270,8 +274,8 @@ Public Class Form1
             Dim w As New SaveFileDialog()
             w.Filter = "Flash File (.swf) | *.swf*"
             If w.ShowDialog() = Windows.Forms.DialogResult.OK Then
-                ' ".swf" is always appended to the chosen name, so "copy" is saved as "copy.swf".
-                FileCopy(FLASHOCX.Movie, w.FileName + ".swf")
+                ' ".swf" is appended to a chosen name that lacks it, so "copy" is saved as "copy.swf".
+                FileCopy(FLASHOCX.Movie, If(w.FileName.EndsWith(".swf", StringComparison.OrdinalIgnoreCase), w.FileName, w.FileName + ".swf"))
             End If
         Else : MsgBox("There is no movie loaded.", MsgBoxStyle.Information)
         End If

@@ -5,10 +5,11 @@ Imports System.Threading
 ' Tools > Flash Files Downloader (Dialog2), on a page served on port 80 of this machine.
 Public Class DownloaderTests
     Private Const Page As String = "<html><body><embed src=""http://127.0.0.1/movies/one.swf""><embed src='/movies/two.swf'>" &
-                                   "<a href=""http://127.0.0.1/movies/one.swf"">again</a></body></html>"
+                                   "<a href=""http://127.0.0.1/movies/one.swf"">again</a><embed src=""//127.0.0.1/movies/two.swf"">" &
+                                   "<embed src='https://127.0.0.1/movies/three.swf'><embed src='/movies/gone.swf'></body></html>"
     Private Shared ReadOnly Site As Dictionary(Of String, Byte()) = Serve()
 
-    ' Serves the page and its two movies until the tests end.
+    ' Serves the page and its two movies until the tests end; any other address is not found.
     Private Shared Function Serve() As Dictionary(Of String, Byte())
         Dim folder As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
         Directory.CreateDirectory(folder)
@@ -22,8 +23,12 @@ Public Class DownloaderTests
         Dim server As New Thread(Sub()
                                      Do
                                          Dim request As HttpListenerContext = listener.GetContext()
-                                         Dim body As Byte() = files(request.Request.Url.AbsolutePath)
-                                         request.Response.OutputStream.Write(body, 0, body.Length)
+                                         Dim body As Byte() = Nothing
+                                         If files.TryGetValue(request.Request.Url.AbsolutePath, body) Then
+                                             request.Response.OutputStream.Write(body, 0, body.Length)
+                                         Else
+                                             request.Response.StatusCode = 404
+                                         End If
                                          request.Response.Close()
                                      Loop
                                  End Sub)
@@ -48,7 +53,8 @@ Public Class DownloaderTests
         Ui.Run(Sub(dir)
                    Dim downloader As Dialog2 = Search()
                    Assert.Equal({"Search Completed."}, Said)
-                   Assert.Equal({"http://127.0.0.1/movies/one.swf", "http://127.0.0.1/movies/two.swf"}, downloader.CheckedListBox1.Items.Cast(Of String)())
+                   Assert.Equal({"http://127.0.0.1/movies/one.swf", "http://127.0.0.1/movies/two.swf", "https://127.0.0.1/movies/three.swf", "http://127.0.0.1/movies/gone.swf"},
+                                downloader.CheckedListBox1.Items.Cast(Of String)())
                End Sub)
     End Sub
 
@@ -65,13 +71,15 @@ Public Class DownloaderTests
     End Sub
 
     <Fact>
-    Public Sub DownloadAndAddAlsoAddsToThePlaylist()
+    Public Sub DownloadAndAddAlsoAddsToThePlaylistAllButAMissingFile()
         Ui.Run(Sub(dir)
                    Dim downloader As Dialog2 = Search()
                    downloader.CheckedListBox1.SetItemChecked(0, True)
                    downloader.CheckedListBox1.SetItemChecked(1, True)
-                   Answer(dir)
+                   downloader.CheckedListBox1.SetItemChecked(3, True)
+                   Answer(dir, "OK")
                    downloader.Button3.PerformClick()
+                   Assert.StartsWith("Error in downloading 'gone.swf' , ", Said.Last())
                    Assert.Equal(Site("/movies/one.swf"), File.ReadAllBytes(dir & "/one.swf"))
                    Dim main As Form1 = WindowsApplication1.My.MyProject.Forms.Form1
                    Assert.Equal({"one", "two"}, main.ListBox1.Items.Cast(Of String)())
