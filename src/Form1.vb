@@ -1,6 +1,5 @@
 Public Class Form1
-    Dim k As Boolean = False
-    Dim j As New AxShockwaveFlashObjects.AxShockwaveFlash
+    Dim seeking As Boolean = False
     Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         ' Missing helper files only produce a warning. Loading continues and the player itself
         ' still works.
@@ -40,7 +39,6 @@ Public Class Form1
             Next
             s.Close()
         End If
-        j = FLASHOCX
     End Sub
 
     Private Sub MenuItem9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem9.Click
@@ -53,7 +51,7 @@ Public Class Form1
     ''' <summary>
     ''' Removes the selected entries from both lists and rewrites DAT.SDIO.
     ''' </summary>
-    Private Sub Button2_Click()
+    Private Sub DeleteSelectedItems()
         If MsgBox("Are you sure you want to delete te selected item(s) ?", MsgBoxStyle.OkCancel) = MsgBoxResult.Ok Then
             If ListBox1.SelectedIndices.Count <> 0 Then
 
@@ -93,7 +91,7 @@ Public Class Form1
     ''' Adds the chosen files to the playlist and saves it. The save also runs when the dialog is
     ''' cancelled and then rewrites the same list.
     ''' </summary>
-    Sub KL()
+    Sub AddFilesToPlaylist()
         Dim d As New OpenFileDialog()
         d.Filter = "Flash Files (.swf) | *.swf*"
         d.Multiselect = True
@@ -150,9 +148,9 @@ Public Class Form1
     ''' </summary>
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
         Try
-            ' k is True while the mouse is held on the seek bar, so the timer does not move the
-            ' thumb during the user's drag.
-            If (FLASHOCX.Movie <> "") And (Not k = True) Then
+            ' seeking is True while the mouse is held on the seek bar, so the timer does not move
+            ' the thumb during the user's drag.
+            If (FLASHOCX.Movie <> "") And (Not seeking = True) Then
                 ' A CurrentFrame of -1 is below the TrackBar minimum of 0, and assigning it to
                 ' Value would throw, so only the maximum and label are updated in that case.
                 If Not FLASHOCX.CurrentFrame = -1 Then
@@ -196,7 +194,7 @@ Public Class Form1
 
     Private Sub TrackBar1_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles TrackBar1.MouseDown
         ' This is set for any mouse button and cleared in TrackBar1_MouseUp.
-        k = True
+        seeking = True
         If FLASHOCX.Movie <> "" Then
             If e.Button = MouseButtons.Left Then
                 FLASHOCX.GotoFrame(Me.TrackBar1.Value)
@@ -226,7 +224,7 @@ Public Class Form1
 
     Private Sub ToolBar2_ButtonClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.ToolBarButtonClickEventArgs) Handles ToolBar2.ButtonClick
         If e.Button.Name = "ToolBarButton4" Then
-            Me.Button2_Click()
+            Me.DeleteSelectedItems()
 
         End If
     End Sub
@@ -252,7 +250,7 @@ Public Class Form1
     End Sub
 
     Private Sub MenuItem24_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem24.Click
-        KL()
+        AddFilesToPlaylist()
     End Sub
 
     Private Sub MenuItem4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem4.Click
@@ -380,7 +378,7 @@ Public Class Form1
     End Sub
 
     Private Sub TrackBar1_MouseUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles TrackBar1.MouseUp
-        k = False
+        seeking = False
     End Sub
 
     Private Sub TrackBar1_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackBar1.Scroll
