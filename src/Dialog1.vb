@@ -5,7 +5,6 @@ Imports System.IO
 ''' </summary>
 Public Class Dialog1
     Public Ch As Integer = 0
-    Private o As New ListBox
 
     Private Sub Dialog1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         listbox1.ContextMenu = ContextMenu1
@@ -32,24 +31,23 @@ Public Class Dialog1
         Label9.Refresh()
         Label9.Refresh()
         listbox1.Items.Clear()
-        o.Items.Clear()
         If ComboBox1.SelectedIndex = 0 Then
             For Each a As DriveInfo In My.Computer.FileSystem.Drives
                 If a.IsReady Then
                     Dim lb1 As New ListBox
                     Dim lb2 As New ListBox
                     Dim lb3 As New ListBox
-                    Dim input As New RichTextBox
+                    Dim systemFolder As New RichTextBox
                     ' The first three characters of the system folder give its drive root. For
                     ' example, "C:\Windows\system32" gives "C:\", which becomes "C:\Windows", and
                     ' that top-level folder is skipped.
-                    input.Text = Environment.GetFolderPath(Environment.SpecialFolder.System)
-                    input.SelectionStart = 0
-                    input.SelectionLength = 3
+                    systemFolder.Text = Environment.GetFolderPath(Environment.SpecialFolder.System)
+                    systemFolder.SelectionStart = 0
+                    systemFolder.SelectionLength = 3
                     ' The drive root itself is searched for files, not only its subfolders.
                     lb3.Items.Add(a.Name)
                     For Each b As String In Directory.GetDirectories(a.Name)
-                        If b = input.SelectedText & "Windows" Then
+                        If b = systemFolder.SelectedText & "Windows" Then
 
                         Else : lb1.Items.Add(b)
                             lb3.Items.Add(b)
@@ -112,14 +110,14 @@ Public Class Dialog1
                 Dim lb1 As New ListBox
                 Dim lb2 As New ListBox
                 Dim lb3 As New ListBox
-                Dim input As New RichTextBox
-                input.Text = Environment.GetFolderPath(Environment.SpecialFolder.System)
-                input.SelectionStart = 0
-                input.SelectionLength = 3
+                Dim systemFolder As New RichTextBox
+                systemFolder.Text = Environment.GetFolderPath(Environment.SpecialFolder.System)
+                systemFolder.SelectionStart = 0
+                systemFolder.SelectionLength = 3
                 ' A DriveInfo item's ToString is the drive name, for example "C:\".
                 lb3.Items.Add(ComboBox1.Items(ComboBox1.SelectedIndex).ToString)
                 For Each b As String In Directory.GetDirectories(ComboBox1.Items(ComboBox1.SelectedIndex).ToString)
-                    If b = input.SelectedText & "Windows" Then
+                    If b = systemFolder.SelectedText & "Windows" Then
 
                     Else : lb1.Items.Add(b)
                         lb3.Items.Add(b)
@@ -213,17 +211,17 @@ Public Class Dialog1
             Panel2.Top = MousePosition.Y - Me.Top - 100
             If listbox1.SelectedIndex <> -1 Then
                 Label3.Text = "File Name : " & FileIO.FileSystem.GetName(listbox1.SelectedItem)
-                Dim a As Long = FileLen(listbox1.SelectedItem)
-                Dim atoStre As String = a.ToString
+                Dim fileSize As Long = FileLen(listbox1.SelectedItem)
+                Dim sizeText As String = fileSize.ToString
 
-                If a < 1024 Then
+                If fileSize < 1024 Then
 
-                    Label4.Text = "File Size : " & a.ToString & " Bytes"
+                    Label4.Text = "File Size : " & fileSize.ToString & " Bytes"
                 Else
-                    If a >= 1024 And a < 1048576 Then
-                        atoStre = Val(atoStre) / 1024
+                    If fileSize >= 1024 And fileSize < 1048576 Then
+                        sizeText = Val(sizeText) / 1024
                         Dim r As New RichTextBox
-                        r.Text = atoStre
+                        r.Text = sizeText
                         ' This keeps at most three digits after the point. Find selects the ".",
                         ' moving 4 steps passes the point and three digits, and the rest is
                         ' deleted. For example, 2000 bytes gives 1.953125, which shows as "1.953
@@ -236,10 +234,10 @@ Public Class Dialog1
                         Label4.Text = "File Size : " & r.Text & " KB"
                         r.Dispose()
                     End If
-                    If a >= 1048576 Then
-                        atoStre = Val(atoStre) / 1048576
+                    If fileSize >= 1048576 Then
+                        sizeText = Val(sizeText) / 1048576
                         Dim r As New RichTextBox
-                        r.Text = atoStre
+                        r.Text = sizeText
                         r.Find(".")
                         r.SelectionStart += 4
                         r.SelectionLength = r.TextLength
@@ -279,17 +277,17 @@ Public Class Dialog1
             Panel2.Top = MousePosition.Y - Me.Top - 100
             If listbox1.SelectedIndex <> -1 Then
                 Label3.Text = "File Name : " & FileIO.FileSystem.GetName(listbox1.SelectedItem)
-                Dim a As Long = FileLen(listbox1.SelectedItem)
-                Dim atoStre As String = a.ToString
+                Dim fileSize As Long = FileLen(listbox1.SelectedItem)
+                Dim sizeText As String = fileSize.ToString
 
-                If a < 1024 Then
+                If fileSize < 1024 Then
 
-                    Label4.Text = "File Size : " & a.ToString & " Bytes"
+                    Label4.Text = "File Size : " & fileSize.ToString & " Bytes"
                 Else
-                    If a >= 1024 And a < 1048576 Then
-                        atoStre = Val(atoStre) / 1024
+                    If fileSize >= 1024 And fileSize < 1048576 Then
+                        sizeText = Val(sizeText) / 1024
                         Dim r As New RichTextBox
-                        r.Text = atoStre
+                        r.Text = sizeText
                         r.Find(".")
                         r.SelectionStart += 4
                         r.SelectionLength = r.TextLength
@@ -297,10 +295,10 @@ Public Class Dialog1
                         Label4.Text = "File Size : " & r.Text & " KB"
                         r.Dispose()
                     End If
-                    If a >= 1048576 Then
-                        atoStre = Val(atoStre) / 1048576
+                    If fileSize >= 1048576 Then
+                        sizeText = Val(sizeText) / 1048576
                         Dim r As New RichTextBox
-                        r.Text = atoStre
+                        r.Text = sizeText
                         r.Find(".")
                         r.SelectionStart += 4
                         r.SelectionLength = r.TextLength

@@ -4,9 +4,8 @@
 ''' </summary>
 Public Class Dialog4
     Public Ch As Integer = 0
-    Private extraList As New ListBox
 
-    Private Sub Dialog1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub Dialog4_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Both lists share one context menu. The handlers only read listbox1, which works because
         ' ListBox2 copies its selection there.
         listbox1.ContextMenu = ContextMenu1
@@ -50,15 +49,15 @@ Public Class Dialog4
             Me.Panel2.Top = MousePosition.Y - Me.Top - 100
             If Me.listbox1.SelectedIndex <> -1 Then
                 Me.Label3.Text = "File Name : " & Microsoft.VisualBasic.FileIO.FileSystem.GetName(listbox1.SelectedItem)
-                Dim s As Long = FileLen(listbox1.SelectedItem)
-                Dim s1 As String = s.ToString
-                If s < 1024 Then
-                    Me.Label4.Text = "File Size : " & s.ToString & " Bytes"
+                Dim fileSize As Long = FileLen(listbox1.SelectedItem)
+                Dim sizeText As String = fileSize.ToString
+                If fileSize < 1024 Then
+                    Me.Label4.Text = "File Size : " & fileSize.ToString & " Bytes"
                 Else
-                    If s >= 1024 And s < 1048576 Then
-                        s1 = Val(s1) / 1024
+                    If fileSize >= 1024 And fileSize < 1048576 Then
+                        sizeText = Val(sizeText) / 1024
                         Dim c As New RichTextBox
-                        c.Text = s1
+                        c.Text = sizeText
                         ' The division result is trimmed to the dot plus three decimals by editing
                         ' it in a RichTextBox. For example, 5000 bytes gives 4.8828125, shown as
                         ' "4.882 KB".
@@ -69,10 +68,10 @@ Public Class Dialog4
                         Me.Label4.Text = "File Size : " & c.Text & " KB"
                         c.Dispose()
                     End If
-                    If s >= 1048576 Then
-                        s1 = Val(s1) / 1048576
+                    If fileSize >= 1048576 Then
+                        sizeText = Val(sizeText) / 1048576
                         Dim c As New RichTextBox
-                        c.Text = s1
+                        c.Text = sizeText
                         c.Find(".")
                         c.SelectionStart += 4
                         c.SelectionLength = c.TextLength
@@ -110,15 +109,15 @@ Public Class Dialog4
 
             If Me.listbox1.SelectedIndex <> -1 Then
                 Me.Label3.Text = "File Name : " & Microsoft.VisualBasic.FileIO.FileSystem.GetName(listbox1.SelectedItem)
-                Dim s As Long = FileLen(listbox1.SelectedItem)
-                Dim s1 As String = s.ToString
-                If s < 1024 Then
-                    Me.Label4.Text = "File Size : " & s.ToString & " Bytes"
+                Dim fileSize As Long = FileLen(listbox1.SelectedItem)
+                Dim sizeText As String = fileSize.ToString
+                If fileSize < 1024 Then
+                    Me.Label4.Text = "File Size : " & fileSize.ToString & " Bytes"
                 Else
-                    If s >= 1024 And s < 1048576 Then
-                        s1 = Val(s1) / 1024
+                    If fileSize >= 1024 And fileSize < 1048576 Then
+                        sizeText = Val(sizeText) / 1024
                         Dim c As New RichTextBox
-                        c.Text = s1
+                        c.Text = sizeText
                         c.Find(".")
                         c.SelectionStart += 4
                         c.SelectionLength = c.TextLength
@@ -126,10 +125,10 @@ Public Class Dialog4
                         Me.Label4.Text = "File Size : " & c.Text & " KB"
                         c.Dispose()
                     End If
-                    If s >= 1048576 Then
-                        s1 = Val(s1) / 1048576
+                    If fileSize >= 1048576 Then
+                        sizeText = Val(sizeText) / 1048576
                         Dim c As New RichTextBox
-                        c.Text = s1
+                        c.Text = sizeText
                         c.Find(".")
                         c.SelectionStart += 4
                         c.SelectionLength = c.TextLength
@@ -199,14 +198,13 @@ Public Class Dialog4
         Me.Label9.Refresh()
         listbox1.Items.Clear()
         ListBox2.Items.Clear()
-        Dim list As New ListBox
         Dim listfolders As New ListBox
         Dim listsubfolders As New ListBox
         Dim list2 As New ListBox
 
-        Dim Picpath As String = Environment.GetFolderPath(Environment.SpecialFolder.InternetCache) & "\"
-        list2.Items.Add(Picpath)
-        For Each folders As String In System.IO.Directory.GetDirectories(Picpath)
+        Dim cachePath As String = Environment.GetFolderPath(Environment.SpecialFolder.InternetCache) & "\"
+        list2.Items.Add(cachePath)
+        For Each folders As String In System.IO.Directory.GetDirectories(cachePath)
             listfolders.Items.Add(folders)
             list2.Items.Add(folders)
         Next
