@@ -4,9 +4,9 @@ Public Class Dialog2
     ''' Off-screen text buffer used only for Find and selection edits.
     ''' </summary>
     Dim RichTextBox1 As New RichTextBox
-    Dim o As Integer = 0
+    Dim parsed As Integer = 0
     Private Sub Button1_Click() Handles Button1.Click
-        o = 0
+        parsed = 0
         If TextBox1.Text = "http://" Or TextBox1.Text = "" Or TextBox1.Text = "http://www." Then
             MsgBox("Please enter a webpage address.", MsgBoxStyle.Information)
             Exit Sub
@@ -17,11 +17,10 @@ Public Class Dialog2
         Me.Button1.Enabled = False
     End Sub
 
-    Dim kop As Integer = 0
     Private Sub WebBrowser1_DocumentCompleted(ByVal sender As Object, ByVal e As System.Windows.Forms.WebBrowserDocumentCompletedEventArgs) Handles WebBrowser1.DocumentCompleted
         ' DocumentCompleted can fire more than once for one page. Only the first firing after
-        ' Start is parsed, until o is reset.
-        If o = 0 Then
+        ' Start is parsed: Start sets parsed back to 0.
+        If parsed = 0 Then
             Me.CheckedListBox1.Items.Clear()
             Me.Label9.Text = "Processing The Data..."
             ' Parsing runs on the UI thread, so the label is repainted now, before the UI stops
@@ -41,7 +40,7 @@ Public Class Dialog2
                 Dim RichTextBox2 As New RichTextBox
                 ' Index just past ".swf", so the closing quote is left out of the link. For
                 ' src="/a/b.swf" the match starts at 9, giving 13.
-                Dim dummy As Integer = RichTextBox1.SelectionStart + 4
+                Dim linkEnd As Integer = RichTextBox1.SelectionStart + 4
                 ' Walks back one character at a time to the nearest quote before the match, which
                 ' is where the link starts.
                 Do Until RichTextBox1.SelectedText = Me.Label2.Text
@@ -51,7 +50,7 @@ Public Class Dialog2
                 RichTextBox1.SelectionStart += 1
                 ' In the src="/a/b.swf" example the quote is at 4, so the selection becomes 5 to
                 ' 13, which is "/a/b.swf".
-                RichTextBox1.SelectionLength = dummy - RichTextBox1.SelectionStart
+                RichTextBox1.SelectionLength = linkEnd - RichTextBox1.SelectionStart
                 RichTextBox2.Text = RichTextBox1.SelectedText
                 RichTextBox2.SelectionStart = 0
                 RichTextBox2.SelectionLength = 1
@@ -82,13 +81,13 @@ Public Class Dialog2
             Do While RichTextBox1.Text.Contains(".swf'")
                 RichTextBox1.Find(".swf'", RichTextBoxFinds.None)
                 Dim RichTextBox2 As New RichTextBox
-                Dim dummy As Integer = RichTextBox1.SelectionStart + 4
+                Dim linkEnd As Integer = RichTextBox1.SelectionStart + 4
                 Do Until RichTextBox1.SelectedText = "'"
                     RichTextBox1.SelectionStart -= 1
                     RichTextBox1.SelectionLength = 1
                 Loop
                 RichTextBox1.SelectionStart += 1
-                RichTextBox1.SelectionLength = dummy - RichTextBox1.SelectionStart
+                RichTextBox1.SelectionLength = linkEnd - RichTextBox1.SelectionStart
                 RichTextBox2.Text = RichTextBox1.SelectedText
                 RichTextBox2.SelectionStart = 0
                 RichTextBox2.SelectionLength = 1
@@ -119,7 +118,7 @@ Public Class Dialog2
             End If
             WebBrowser1.Stop()
             Me.Button1.Enabled = True
-            o = 1
+            parsed = 1
         End If
     End Sub
 
