@@ -1,6 +1,6 @@
 Imports System.IO
 
-' The main window: start, File, View, the player and the playlist (J1 to J8, J10).
+' The main window: start, File, View, the player and the playlist.
 Public Class MainWindowTests
 
     <Fact>
